@@ -8,6 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class bloodbank_recordbleedingprocess_aspx
         Inherits Global.BloodBank_RecordBleedingProcess
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared initialized As Boolean
         Private Shared stringResource As Object
@@ -1176,7 +1177,7 @@ Namespace ASP
             UPDpanel = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf BuildUpdatePanelContent))
             panel.ID = "UPDpanel"
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 100%; height : 100%; box-sizing: border-box; ")
+            TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "width: 100%; height : 100%; box-sizing: border-box; ")
             Return panel
         End Function
 
