@@ -13,6 +13,44 @@
 
      <script language="javascript" type="text/javascript" src="../jqueryui/js/jquery.min.js"></script>
 
+    <script language="javascript" type="text/javascript" src="../jqueryui/js/jquery.dataTables.min.js"></script>
+
+    <script language="javascript" type="text/javascript">
+        // Shows one tab: its header gets "active" and its contents "tab_contents_active".
+        function showTab(header, contents) {
+            $('#LiOne, #LiTwo').removeClass('active');
+            $('#tab_5_contents, #tab_grid_contents').removeClass('tab_contents_active');
+            $(header).addClass('active');
+            $(contents).addClass('tab_contents_active');
+        }
+
+        // A click on a tab's header shows its tab. On load, the tab shown is the one that holds the
+        // panel that the server left visible: the approved donors (PRLeftDiv), else the bleeded donors.
+        function loadTabs() {
+            $('#LiOne').click(function () { showTab('#LiOne', '#tab_5_contents'); });
+            $('#LiTwo').click(function () { showTab('#LiTwo', '#tab_grid_contents'); });
+            if ($('#PRLeftDiv').length > 0) {
+                showTab('#LiOne', '#tab_5_contents');
+            } else {
+                showTab('#LiTwo', '#tab_grid_contents');
+            }
+        }
+
+        function SetDatatableForAprovedDonors() {
+            $('#tblScreenedDetails').DataTable();
+        }
+
+        function ShowError(title, message) {
+            alert(title + '\n\n' + message);
+        }
+
+        // Opens the bleeding entry page (BleedingEntry.aspx, a page of the larger program) for one record.
+        function LoadEditTargetPage(bleedingCode, screeningCode, donorId) {
+            window.location.href = 'BleedingEntry.aspx?BleedingCode=' + encodeURIComponent(bleedingCode) +
+                '&ScreeningCode=' + encodeURIComponent(screeningCode) + '&DonorID=' + encodeURIComponent(donorId);
+        }
+    </script>
+
     <style type="text/css">
         #tblScreenedDetails td
         {
@@ -32,7 +70,14 @@
             <div>
                 <asp:UpdatePanel runat="server" ID="UPDpanel" style="width: 100%; height : 100%; box-sizing: border-box; ">
                     <ContentTemplate>
+                        <ul class="tabs">
+                            <li id="LiOne" class="active">Approved donors</li>
+                            <li id="LiTwo">Bleeded donors</li>
+                        </ul>
+                        <div id="tab_5_contents" class="tab_contents tab_contents_active">
+                        <div id="PRTitleDiv" class="TitleDisplay">Donors approved for bleeding</div>
                         <div id="PRLeftDiv" runat="server">
+                            <div id="DIVRPT">
                             <asp:Repeater ID="rptScreenedDetailsApproved"  runat="server">
                                 <HeaderTemplate>
                                                         <table id="tblScreenedDetails" style="" width="100%" border="0" cellspacing="0"
@@ -127,10 +172,16 @@
                                                         </table>
                                                     </FooterTemplate>
                                                 </asp:Repeater>
+                            </div>
+                            <div id="mesge">
                                                 <asp:Label runat="server" ID="LBLnodataApproved" Text="No Donors added for Bleeding" Style="font-weight: bold;"
                                                     ForeColor="Red">
                                                 </asp:Label>
+                            </div>
                         </div>
+                        </div>
+                        <div id="tab_grid_contents" class="tab_contents">
+                        <div id="DIV2" class="disply">
                         <table>
                                                         <tr id="TDsearchControls" runat="server">
                                                             <td align="left" style="">
@@ -233,6 +284,8 @@
                             </Columns>
 
                         </asp:GridView>
+                        </div>
+                        </div>
                         <div style="width: 100%; height: 30px;">
                             <input type="button" id="btnRegistration" runat="server" class="NewButton" style="height: 35px; width: 50px;" value="Save" />
                             <input type="button" id="btnViewBleededDetails" runat="server" class="NewButton" title="Click to view bleeded donors"
