@@ -39,6 +39,11 @@ Public Class Visit
         Return Regex.Matches(Html, "id=' SelectedDonorRow([^']*)'[^>]*>\s*<td[^>]*>\s*(\d+)").Cast(Of Match)().Select(Function(M) M.Groups(2).Value & ":" & M.Groups(1).Value).ToArray()
     End Function
 
+    ''' <summary>The bleeding codes of the grid's rows, the first cell of each.</summary>
+    Public Function Codes() As String()
+        Return Grid().Skip(1).Select(Function(Row) Row.Split("|"c)(0)).ToArray()
+    End Function
+
     ''' <summary>The grid's header cells and its rows' cells, each row's cells joined by "|".</summary>
     Public Function Grid() As String()
         Dim Table As String = Regex.Match(Html, "<table[^>]*id=""grdCampDetails"".*?</table>", RegexOptions.Singleline).Value
