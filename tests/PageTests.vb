@@ -156,7 +156,7 @@ Public Class PageTests
         Page.PostBack("btnSearch", "Search", "txtBloodGroupSearch", "AB", "txtDonorNameSearch", "Ann")
         Page.PostBack("btnClose", "Clear")
         Assert.Equal({"1", "2"}, Page.Codes())
-        Assert.Matches("<input name=""txtBloodGroupSearch"" id=""txtBloodGroupSearch"" type=""text"" style", Page.Html)
+        Assert.Contains("<input name=""txtBloodGroupSearch"" id=""txtBloodGroupSearch"" type=""text"" style", Page.Html)
         Assert.DoesNotContain("value=""Ann""", Page.Html)
     End Sub
 
