@@ -169,7 +169,7 @@ Partial Class BloodBank_RecordBleedingProcess
 #Region "grdCampDetails Page Index Changing"
     ''' <summary>
     ''' The new PageIndex is set before the rebind so the grid shows that page. This query passes
-    ''' empty search arguments, the same call as InitializeContents.
+    ''' the search boxes' values, as btnSearch does, so a search's filter stays on every page.
     ''' </summary>
     Protected Sub grdCampDetails_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles grdCampDetails.PageIndexChanging
         Try
@@ -184,7 +184,7 @@ Partial Class BloodBank_RecordBleedingProcess
             If Val(hidHeight.Value) > 1 Then
                 Me.grdCampDetails.PageSize = CInt(Val(hidHeight.Value))
             End If
-            Me.grdCampDetails.DataSource = objBloodBLL.GetBleededDonorsDetails(False, "", "", "", "", "", "", "", "", "", Trim(Session("HoCode")))
+            Me.grdCampDetails.DataSource = objBloodBLL.GetBleededDonorsDetails(False, txtDonorTypeSearch.Value, txtDonorIDSearch.Value, txtDonorNameSearch.Value, txtBloodGroupSearch.Value, txtBleedingRefernceCodeSearch.Value, txtWholeBloodBagNoSearch.Value, txtBloodVolumeInBagSearch.Value, txtBleedingApprovedDoctorSearch.Value, txtLabTechnicanSearch.Value, Trim(Session("HoCode")))
             Me.grdCampDetails.DataBind()
             For i = 0 To Me.grdCampDetails.Rows.Count - 1
                 If hidMode.Value <> "N" Then

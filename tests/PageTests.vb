@@ -107,14 +107,19 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub APagerLinkShowsTheNextPagesRecords()
+    Public Sub APagerLinkShowsTheNextPagesRecordsAndKeepsASearchsFilter()
         For Code As Integer = 1 To 16
             AddRecord(Code, "HO1")
+            AddRecord(Code + 16, "HO1", BloodGroup:="AB")
         Next
         Dim Page As Visit = ViewBleeded()
         Page.Click("grdCampDetails", "Page$2")
-        Assert.Equal({"15", "16"}, Page.Codes())
+        Assert.Equal(Enumerable.Range(15, 14).Select(Function(Code) CStr(Code)), Page.Codes())
         Assert.DoesNotContain("id=""PRLeftDiv""", Page.Html)
+        Page = ViewBleeded()
+        Page.PostBack("btnSearch", "Search", "txtBloodGroupSearch", "AB")
+        Page.Click("grdCampDetails", "Page$2")
+        Assert.Equal({"31", "32"}, Page.Codes())
     End Sub
 
     <Theory>
