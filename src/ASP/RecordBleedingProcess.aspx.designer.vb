@@ -89,20 +89,13 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function BuildHead() As HtmlHead
             Dim head As New HtmlHead("head")
-            Dim title As HtmlTitle = BuildTitle()
-            Dim iconLink, styleLink, statusMenuLink, patientRecordLink, jqueryUiLink As HtmlLink
             Dim parser As IParserAccessor = head
-            parser.AddParsedSubObject(title)
-            iconLink = BuildIconLink()
-            parser.AddParsedSubObject(iconLink)
-            styleLink = BuildStyleLink()
-            parser.AddParsedSubObject(styleLink)
-            statusMenuLink = BuildStatusMenuLink()
-            parser.AddParsedSubObject(statusMenuLink)
-            patientRecordLink = BuildPatientRecordLink()
-            parser.AddParsedSubObject(patientRecordLink)
-            jqueryUiLink = BuildJQueryUiLink()
-            parser.AddParsedSubObject(jqueryUiLink)
+            parser.AddParsedSubObject(BuildTitle())
+            parser.AddParsedSubObject(BuildIconLink())
+            parser.AddParsedSubObject(BuildStyleLink())
+            parser.AddParsedSubObject(BuildStatusMenuLink())
+            parser.AddParsedSubObject(BuildPatientRecordLink())
+            parser.AddParsedSubObject(BuildJQueryUiLink())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 19938, True))
             Return head
         End Function
@@ -386,30 +379,15 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub BuildItemTemplate(ByVal ctrl As Control)
-            Dim rowStart As DataBoundLiteralControl = BuildRowStartLiteral()
-            Dim slNo As HtmlInputHidden
-            Dim donorIdLiteral As DataBoundLiteralControl
-            Dim donorId As HtmlInputHidden
-            Dim screeningCodeLiteral As DataBoundLiteralControl
-            Dim screeningCode As HtmlInputHidden
-            Dim details As DataBoundLiteralControl
-            Dim status As HtmlGenericControl
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(rowStart)
-            slNo = BuildHidSLno()
-            parser.AddParsedSubObject(slNo)
-            donorIdLiteral = BuildDonorIdLiteral()
-            parser.AddParsedSubObject(donorIdLiteral)
-            donorId = BuildHidDonorId()
-            parser.AddParsedSubObject(donorId)
-            screeningCodeLiteral = BuildScreeningCodeLiteral()
-            parser.AddParsedSubObject(screeningCodeLiteral)
-            screeningCode = BuildHidScreeningCode()
-            parser.AddParsedSubObject(screeningCode)
-            details = BuildDetailsLiteral()
-            parser.AddParsedSubObject(details)
-            status = BuildStatusLabel()
-            parser.AddParsedSubObject(status)
+            parser.AddParsedSubObject(BuildRowStartLiteral())
+            parser.AddParsedSubObject(BuildHidSLno())
+            parser.AddParsedSubObject(BuildDonorIdLiteral())
+            parser.AddParsedSubObject(BuildHidDonorId())
+            parser.AddParsedSubObject(BuildScreeningCodeLiteral())
+            parser.AddParsedSubObject(BuildHidScreeningCode())
+            parser.AddParsedSubObject(BuildDetailsLiteral())
+            parser.AddParsedSubObject(BuildStatusLabel())
             parser.AddParsedSubObject(New LiteralControl("</td>" & vbCrLf & "                                                        </tr>" & vbCrLf & "                                                    "))
         End Sub
 
@@ -448,15 +426,11 @@ Namespace ASP
             PRLeftDiv = div
             div.TemplateControl = Me
             div.ID = "PRLeftDiv"
-            Dim rpt As Repeater
-            Dim lbl As Label
             Dim parser As IParserAccessor = div
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(19938, 274, True))
-            rpt = BuildRptScreenedDetailsApproved()
-            parser.AddParsedSubObject(rpt)
+            parser.AddParsedSubObject(BuildRptScreenedDetailsApproved())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20212, 379, True))
-            lbl = BuildLBLnodataApproved()
-            parser.AddParsedSubObject(lbl)
+            parser.AddParsedSubObject(BuildLBLnodataApproved())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20591, 256, True))
             Return div
         End Function
@@ -740,44 +714,28 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function BuildCloseCell() As HtmlTableCell
             Dim cell As New HtmlTableCell("td")
-            Dim btn As Button
-            Dim hidden As HtmlInputHidden
             Dim parser As IParserAccessor = cell
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                            "))
-            btn = BuildBtnClose()
-            parser.AddParsedSubObject(btn)
+            parser.AddParsedSubObject(BuildBtnClose())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                            "))
-            hidden = BuildTxtInit()
-            parser.AddParsedSubObject(hidden)
+            parser.AddParsedSubObject(BuildTxtInit())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                        "))
             Return cell
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub BuildSearchCells(ByVal cells As HtmlTableCellCollection)
-            Dim donorTypeCell As HtmlTableCell = BuildDonorTypeCell()
-            cells.Add(donorTypeCell)
-            Dim searchCell, closeCell As HtmlTableCell
-            Dim donorIdCell As HtmlTableCell = BuildDonorIdCell()
-            cells.Add(donorIdCell)
-            Dim donorNameCell As HtmlTableCell = BuildDonorNameCell()
-            cells.Add(donorNameCell)
-            Dim bloodGroupCell As HtmlTableCell = BuildBloodGroupCell()
-            cells.Add(bloodGroupCell)
-            Dim bleedingCodeCell As HtmlTableCell = BuildBleedingCodeCell()
-            cells.Add(bleedingCodeCell)
-            Dim bagNoCell As HtmlTableCell = BuildBagNoCell()
-            cells.Add(bagNoCell)
-            Dim volumeCell As HtmlTableCell = BuildVolumeCell()
-            cells.Add(volumeCell)
-            Dim doctorCell As HtmlTableCell = BuildDoctorCell()
-            cells.Add(doctorCell)
-            Dim labTechnicianCell As HtmlTableCell = BuildLabTechnicianCell()
-            cells.Add(labTechnicianCell)
-            searchCell = BuildSearchCell()
-            cells.Add(searchCell)
-            closeCell = BuildCloseCell()
-            cells.Add(closeCell)
+            cells.Add(BuildDonorTypeCell())
+            cells.Add(BuildDonorIdCell())
+            cells.Add(BuildDonorNameCell())
+            cells.Add(BuildBloodGroupCell())
+            cells.Add(BuildBleedingCodeCell())
+            cells.Add(BuildBagNoCell())
+            cells.Add(BuildVolumeCell())
+            cells.Add(BuildDoctorCell())
+            cells.Add(BuildLabTechnicianCell())
+            cells.Add(BuildSearchCell())
+            cells.Add(BuildCloseCell())
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -998,38 +956,21 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub BuildColumns(ByVal columns As DataControlFieldCollection)
-            Dim bleedingCodeField As BoundField = BuildBleedingCodeField()
-            columns.Add(bleedingCodeField)
-            Dim bagNoField, volumeField, doctorField, departmentField, labTechnicianField As BoundField
-            Dim editField As TemplateField
-            Dim bleededDateField As BoundField = BuildBleededDateField()
-            columns.Add(bleededDateField)
-            Dim screeningCodeField As BoundField = BuildScreeningCodeField()
-            columns.Add(screeningCodeField)
-            Dim screenedDateField As BoundField = BuildScreenedDateField()
-            columns.Add(screenedDateField)
-            Dim donorIdField As BoundField = BuildDonorIdField()
-            columns.Add(donorIdField)
-            Dim donorNameField As BoundField = BuildDonorNameField()
-            columns.Add(donorNameField)
-            Dim donorTypeField As BoundField = BuildDonorTypeField()
-            columns.Add(donorTypeField)
-            Dim genderField As BoundField = BuildGenderField()
-            columns.Add(genderField)
-            Dim bloodGroupField As BoundField = BuildBloodGroupField()
-            columns.Add(bloodGroupField)
-            bagNoField = BuildBagNoField()
-            columns.Add(bagNoField)
-            volumeField = BuildVolumeField()
-            columns.Add(volumeField)
-            doctorField = BuildDoctorField()
-            columns.Add(doctorField)
-            departmentField = BuildDepartmentField()
-            columns.Add(departmentField)
-            labTechnicianField = BuildLabTechnicianField()
-            columns.Add(labTechnicianField)
-            editField = BuildEditField()
-            columns.Add(editField)
+            columns.Add(BuildBleedingCodeField())
+            columns.Add(BuildBleededDateField())
+            columns.Add(BuildScreeningCodeField())
+            columns.Add(BuildScreenedDateField())
+            columns.Add(BuildDonorIdField())
+            columns.Add(BuildDonorNameField())
+            columns.Add(BuildDonorTypeField())
+            columns.Add(BuildGenderField())
+            columns.Add(BuildBloodGroupField())
+            columns.Add(BuildBagNoField())
+            columns.Add(BuildVolumeField())
+            columns.Add(BuildDoctorField())
+            columns.Add(BuildDepartmentField())
+            columns.Add(BuildLabTechnicianField())
+            columns.Add(BuildEditField())
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -1135,39 +1076,25 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub BuildUpdatePanelContent(ByVal ctrl As Control)
-            Dim leftDiv As HtmlGenericControl
-            Dim searchRow As HtmlTableRow
-            Dim grid As GridView
-            Dim registration, viewBleeded, addNew, regClose As HtmlInputButton
-            Dim height, mode As HtmlInputHidden
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20847, 1194, True))
-            leftDiv = BuildPRLeftDiv()
-            parser.AddParsedSubObject(leftDiv)
+            parser.AddParsedSubObject(BuildPRLeftDiv())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(22041, 561, True))
-            searchRow = BuildTDsearchControls()
-            parser.AddParsedSubObject(searchRow)
+            parser.AddParsedSubObject(BuildTDsearchControls())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(22602, 350, True))
-            grid = BuildGrdCampDetails()
-            parser.AddParsedSubObject(grid)
+            parser.AddParsedSubObject(BuildGrdCampDetails())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(22952, 453, True))
-            registration = BuildBtnRegistration()
-            parser.AddParsedSubObject(registration)
+            parser.AddParsedSubObject(BuildBtnRegistration())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            "))
-            viewBleeded = BuildBtnViewBleededDetails()
-            parser.AddParsedSubObject(viewBleeded)
+            parser.AddParsedSubObject(BuildBtnViewBleededDetails())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            "))
-            addNew = BuildBtnAddNew()
-            parser.AddParsedSubObject(addNew)
+            parser.AddParsedSubObject(BuildBtnAddNew())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            "))
-            regClose = BuildBtnRegClose()
-            parser.AddParsedSubObject(regClose)
+            parser.AddParsedSubObject(BuildBtnRegClose())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </div>" & vbCrLf & vbCrLf & "                             "))
-            height = BuildHidHeight()
-            parser.AddParsedSubObject(height)
+            parser.AddParsedSubObject(BuildHidHeight())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                             "))
-            mode = BuildHidMode()
-            parser.AddParsedSubObject(mode)
+            parser.AddParsedSubObject(BuildHidMode())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
         End Sub
 
@@ -1198,19 +1125,13 @@ Namespace ASP
             Dim form As New HtmlForm()
             form1 = form
             form.ID = "form1"
-            Dim manager As ScriptManager
-            Dim panel As UpdatePanel
-            Dim submit As HtmlInputSubmit
             Dim parser As IParserAccessor = form
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
-            manager = BuildScriptManager1()
-            parser.AddParsedSubObject(manager)
+            parser.AddParsedSubObject(BuildScriptManager1())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(23405, 340, True))
-            panel = BuildUPDpanel()
-            parser.AddParsedSubObject(panel)
+            parser.AddParsedSubObject(BuildUPDpanel())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            </div>" & vbCrLf & "        </div>" & vbCrLf & "    "))
-            submit = BuildBtnCloseImgUpload()
-            parser.AddParsedSubObject(submit)
+            parser.AddParsedSubObject(BuildBtnCloseImgUpload())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <iframe id=""divPhotoCapture"" style=""padding: 0px 0px 0px 0px; display: none;""></iframe>" & vbCrLf & "    "))
             Return form
         End Function
@@ -1218,19 +1139,13 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub BuildControlTree(ByVal ctrl As bloodbank_recordbleedingprocess_aspx)
             Me.InitializeCulture()
-            Dim head As HtmlHead
-            Dim titleDiv As HtmlGenericControl
-            Dim form As HtmlForm
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
-            head = BuildHead()
-            parser.AddParsedSubObject(head)
+            parser.AddParsedSubObject(BuildHead())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(23745, 458, True))
-            titleDiv = BuildDivPatientTitle()
-            parser.AddParsedSubObject(titleDiv)
+            parser.AddParsedSubObject(BuildDivPatientTitle())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
-            form = BuildForm1()
-            parser.AddParsedSubObject(form)
+            parser.AddParsedSubObject(BuildForm1())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf))
         End Sub
 
