@@ -13,8 +13,8 @@ Partial Class BloodBank_RecordBleedingProcess
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Mode becomes "N" only when the query string holds exactly "N". A missing or other value
         ' falls back to "O", and hidMode then decides whether grid column 10 is shown.
-        If IsNothing(Request("Mode")) = False And CType(Request("Mode"), String) = "N" Then
-            hidMode.Value = CType(Request("Mode"), String)
+        If IsNothing(Request("Mode")) = False And Request("Mode") = "N" Then
+            hidMode.Value = Request("Mode")
         Else
             hidMode.Value = "O"
         End If
@@ -38,8 +38,7 @@ Partial Class BloodBank_RecordBleedingProcess
     Sub InitializeRPTcontainerApproved()
         Try
             Dim objBloodBLL As New BloodBankBLL
-            Dim Dt As New DataTable
-            Dt = objBloodBLL.GetScreenedInfo("", "", "", "", "", "", "", "A", Trim(Session("HoCode")))
+            Dim Dt As DataTable = objBloodBLL.GetScreenedInfo("", "", "", "", "", "", "", "A", Trim(Session("HoCode")))
             If Dt.Rows.Count > 0 Then
                 ' SLNO is placed at ordinal 0 so it becomes the first column and numbers rows from
                 ' 1. For example, the fourth row gets 4. It is added only when rows exist.
@@ -100,10 +99,10 @@ Partial Class BloodBank_RecordBleedingProcess
                     Me.grdCampDetails.HeaderRow.Cells.Item(10).Visible = False
                 End If
             Next
-            If CType(Request("tabtoshow"), String) = "second" Then
+            If Request("tabtoshow") = "second" Then
                 RunScript("$('#LiOne').removeClass('active');$('#LiTwo').addClass('active');", True)
                 RunScript("$('#tab_5_contents').removeClass('tab_contents_active');$('#tab_grid_contents').addClass('tab_contents_active');", True)
-            ElseIf CType(Request("tabtoshow"), String) = "first" Then
+            ElseIf Request("tabtoshow") = "first" Then
                 RunScript("$('#LiTwo').removeClass('active');$('#LiOne').addClass('active');", True)
                 RunScript("$('#tab_grid_contents').removeClass('tab_contents_active');$('#tab_5_contents').addClass('tab_contents_active');", True)
             End If
@@ -211,7 +210,6 @@ Partial Class BloodBank_RecordBleedingProcess
                 ' literals.
                 If Val(e.CommandArgument) > 0 Then
                     Dim SelectedRow As GridViewRow = CType(CType(e.CommandSource, Control).NamingContainer, GridViewRow)
-                    Dim grid_index As Integer = SelectedRow.RowIndex
                     RunScript("LoadEditTargetPage('" & Val(e.CommandArgument) & "', '" & HttpUtility.JavaScriptStringEncode(SelectedRow.Cells(2).Text.Trim) & "', '" & HttpUtility.JavaScriptStringEncode(SelectedRow.Cells(4).Text.Trim) & "')", True)
                     RunScript("$('#LiOne').removeClass('active');$('#LiTwo').addClass('active');", True)
                     RunScript("$('#tab_5_contents').removeClass('tab_contents_active');$('#tab_grid_contents').addClass('tab_contents_active');", True)
