@@ -226,7 +226,7 @@ Partial Class BloodBank_RecordBleedingProcess
     Protected Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim DonorType As String = "", SDonorID As String = "", SDonorName As String = "",
             SSearchBloodGroup As String = "", SSearchBloodRefernceCode As String = "",
-            sWholeBloodBagNo As String = "", BloodVolumeInBag As String = "", BleedingApprovedDoctor As String = "", LabTechnicL As String = ""
+            sWholeBloodBagNo As String = "", BloodVolumeInBag As String = "", BleedingApprovedDoctor As String = "", LabTechnician As String = ""
         PRLeftDiv.Visible = False
         RunScript("$('#DIV2').removeClass('disply')", True)
         RunScript("$('#PRTitleDiv').addClass('disply');", True)
@@ -243,10 +243,10 @@ Partial Class BloodBank_RecordBleedingProcess
         If txtWholeBloodBagNoSearch.Value.Length > 0 Then sWholeBloodBagNo = txtWholeBloodBagNoSearch.Value
         If txtBloodVolumeInBagSearch.Value.Length > 0 Then BloodVolumeInBag = txtBloodVolumeInBagSearch.Value
         If txtBleedingApprovedDoctorSearch.Value.Length > 0 Then BleedingApprovedDoctor = txtBleedingApprovedDoctorSearch.Value
-        If txtLabTechnicanSearch.Value.Length > 0 Then LabTechnicL = txtLabTechnicanSearch.Value
+        If txtLabTechnicanSearch.Value.Length > 0 Then LabTechnician = txtLabTechnicanSearch.Value
         Dim objBloodBLL As New BloodBankBLL
         Dim i As Integer = 0
-        Me.grdCampDetails.DataSource = objBloodBLL.GetBleededDonorsDetails(False, DonorType, SDonorID, SDonorName, SSearchBloodGroup, SSearchBloodRefernceCode, sWholeBloodBagNo, BloodVolumeInBag, BleedingApprovedDoctor, LabTechnicL, Trim(Session("HoCode")))
+        Me.grdCampDetails.DataSource = objBloodBLL.GetBleededDonorsDetails(False, DonorType, SDonorID, SDonorName, SSearchBloodGroup, SSearchBloodRefernceCode, sWholeBloodBagNo, BloodVolumeInBag, BleedingApprovedDoctor, LabTechnician, Trim(Session("HoCode")))
         Me.grdCampDetails.DataBind()
 
         For i = 0 To Me.grdCampDetails.Rows.Count - 1
